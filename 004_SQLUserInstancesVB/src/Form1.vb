@@ -11,6 +11,10 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SampleTableTableAdapter.Fill(Me.UserInstancesVBDataSet.SampleTable)
+        ' Mono's grid misses rows filled while it is bound and keeps a phantom new row: drop that row
+        ' and rebind, so the grid shows the rows and Save does not insert an empty one.
+        Me.SampleTableBindingSource.CancelEdit()
+        Me.SampleTableBindingSource.ResetBindings(True)
 
     End Sub
 End Class
