@@ -373,7 +373,8 @@ Friend Class TdsSession
         Dim closing As Char = ChrW(0)
         For i As Integer = 0 To sql.Length
             If i = sql.Length OrElse (closing = ChrW(0) AndAlso sql(i) = ";"c) Then
-                If sql.Substring(start, i - start).Trim() <> "" Then result.Add(sql.Substring(start, i - start).Trim())
+                Dim statement As String = sql.Substring(start, i - start).Trim()
+                If statement <> "" Then result.Add(statement)
                 start = i + 1
             ElseIf closing <> ChrW(0) Then
                 If sql(i) = closing Then closing = ChrW(0)
