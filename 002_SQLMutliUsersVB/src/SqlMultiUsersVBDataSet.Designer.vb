@@ -351,6 +351,8 @@ Public Class SqlMultiUsersVBDataSet
             MyBase.Columns.Add(Me.columnMoreSampleData)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnSampleID}, true))
             Me.columnSampleID.AutoIncrement = true
+            Me.columnSampleID.AutoIncrementSeed = -1
+            Me.columnSampleID.AutoIncrementStep = -1
             Me.columnSampleID.AllowDBNull = false
             Me.columnSampleID.ReadOnly = true
             Me.columnSampleID.Unique = true

@@ -358,9 +358,10 @@ Public Class UserInstancesVBDataSet
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function AddSampleTableRow(ByVal SampleData As String, ByVal MoreSampleData As String) As SampleTableRow
             Dim rowSampleTableRow As SampleTableRow = CType(Me.NewRow,SampleTableRow)
-            ' Nothing in the first slot leaves SampleID to the auto-number. With the default seed
-            ' 0 and step 1, the first two rows added to a table that never held rows get SampleID
-            ' 0 and 1. The slot order follows the column order set in InitClass.
+            ' Nothing in the first slot leaves SampleID to the auto-number. With seed -1 and step -1
+            ' set in InitClass, the first two rows added to a table that never held rows get SampleID
+            ' -1 and -2 until Save brings back the database's. The slot order follows the column order
+            ' set in InitClass.
             rowSampleTableRow.ItemArray = New Object() {Nothing, SampleData, MoreSampleData}
             Me.Rows.Add(rowSampleTableRow)
             Return rowSampleTableRow
@@ -412,6 +413,8 @@ Public Class UserInstancesVBDataSet
             ' True makes SampleID the primary key, which FindBySampleID depends on.
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnSampleID}, true))
             Me.columnSampleID.AutoIncrement = true
+            Me.columnSampleID.AutoIncrementSeed = -1
+            Me.columnSampleID.AutoIncrementStep = -1
             Me.columnSampleID.AllowDBNull = false
             Me.columnSampleID.ReadOnly = true
             Me.columnSampleID.Unique = true

@@ -81,24 +81,27 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveSendsAddedChangedAndDeletedRowsToTheDatabase()
-        Dim ids As Integer() = Seed("keep", "change", "delete", "gone")
-        ' Deleted behind the form, so the database's next SampleID is not the one the form would guess.
-        Database("DELETE FROM SampleTable WHERE SampleID = @p0", ids(3))
+        Seed()
         Using form As Form1 = ShownForm()
-            Dim table As UserInstancesVBDataSet.SampleTableDataTable = form.UserInstancesVBDataSet.SampleTable
-            table.FindBySampleID(ids(1)).SampleData = "changed"
-            table.FindBySampleID(ids(2)).Delete()
-            form.BindingNavigatorAddNewItem.PerformClick()
-            Dim added As UserInstancesVBDataSet.SampleTableRow = CType(CType(form.SampleTableBindingSource.Current, DataRowView).Row, UserInstancesVBDataSet.SampleTableRow)
-            added.SampleData = "added"
+            Dim added As New List(Of DataRowView)
+            Dim add = Sub(text As String)
+                          form.BindingNavigatorAddNewItem.PerformClick()
+                          added.Add(CType(form.SampleTableBindingSource.Current, DataRowView))
+                          added.Last()("SampleData") = text
+                      End Sub
+            add("first") : add("second")
             form.SampleTableBindingNavigatorSaveItem.PerformClick()
 
-            Assert.Equal(New String() {"keep", "changed", "added"}, StoredSampleData())
-            Assert.Equal(ids(3) + 1, added.SampleID)
+            Assert.Equal(New String() {"first", "second"}, StoredSampleData())
+            Assert.Equal(Database("SELECT SampleID FROM SampleTable ORDER BY SampleID").Rows.Cast(Of DataRow)().Select(Function(row) row(0)).ToArray(), added.Select(Function(row) row("SampleID")).ToArray())
             Assert.False(form.UserInstancesVBDataSet.HasChanges())
-            added.SampleData = "added, then edited"
+            ' Another user's row takes the SampleID that follows the form's rows.
+            Database("INSERT INTO SampleTable (SampleData) VALUES (@p0)", "other user's")
+            added(0).Row("SampleData") = "changed"
+            added(1).Row.Delete()
+            add("third") : add("fourth")
             form.SampleTableBindingNavigatorSaveItem.PerformClick()
-            Assert.Equal("added, then edited", StoredSampleData()(2))
+            Assert.Equal(New String() {"changed", "other user's", "third", "fourth"}, StoredSampleData())
         End Using
     End Sub
 
