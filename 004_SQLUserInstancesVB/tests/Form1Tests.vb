@@ -118,12 +118,23 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub SavingARowThatAnotherUserDeletedIsRefused()
+    Public Sub SavingARowThatAnotherUserChangedOrDeletedIsRefused()
         Dim ids As Integer() = Seed("shared")
         Using form As Form1 = ShownForm()
             Database("DELETE FROM SampleTable WHERE SampleID = @p0", ids(0))
             form.UserInstancesVBDataSet.SampleTable(0).SampleData = "edited"
             Assert.Throws(Of DBConcurrencyException)(Sub() form.SampleTableBindingNavigatorSaveItem.PerformClick())
         End Using
+        ' Another user's change to the row is neither overwritten by an edit of another column nor
+        ' deleted unseen.
+        For Each mine As Action(Of UserInstancesVBDataSet.SampleTableRow) In {Sub(row) row.MoreSampleData = "mine", Sub(row) row.Delete()}
+            ids = Seed("shared")
+            Using form As Form1 = ShownForm()
+                Database("UPDATE SampleTable SET SampleData = @p0 WHERE SampleID = @p1", "theirs", ids(0))
+                mine(form.UserInstancesVBDataSet.SampleTable(0))
+                Assert.Throws(Of DBConcurrencyException)(Sub() form.SampleTableBindingNavigatorSaveItem.PerformClick())
+            End Using
+            Assert.Equal(New String() {"theirs"}, StoredSampleData())
+        Next
     End Sub
 End Class
