@@ -309,8 +309,7 @@ Partial Public Class UserInstancesVBDataSet
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function AddSampleTableRow(ByVal SampleData As String, ByVal MoreSampleData As String) As SampleTableRow
             Dim rowSampleTableRow As SampleTableRow = CType(Me.NewRow,SampleTableRow)
-            Dim columnValuesArray() As Object = New Object() {Nothing, SampleData, MoreSampleData}
-            rowSampleTableRow.ItemArray = columnValuesArray
+            rowSampleTableRow.ItemArray = New Object() {Nothing, SampleData, MoreSampleData}
             Me.Rows.Add(rowSampleTableRow)
             Return rowSampleTableRow
         End Function
